@@ -51,6 +51,7 @@ Public Class Form1
         Exists2(Module1.SaveFolder)
 
         ShokiCheck()
+        If Me.IsDisposed Then Exit Sub
         Me.Show()
 
         'zipインストールの確認
@@ -69,7 +70,7 @@ Public Class Form1
         Dim myWc As System.Net.WebClient
         SaveFileName = Module1.SaveFolder & "\" & saveFile
 
-        URL = "https://data-vendor.example/ss/" & saveFile
+        URL = My.Settings.DataServerUrl & saveFile
         myWc = New System.Net.WebClient()
 
         Try
@@ -108,7 +109,7 @@ Public Class Form1
         For i = 0 To 7
             Try
                 SaveFileName = Module1.SaveFolder & "\" & ssver(i)
-                URL = "https://data-vendor.example/ss/" & Ynendo & "/" & ssver(i)
+                URL = My.Settings.DataServerUrl & Ynendo & "/" & ssver(i)
                 myWc.DownloadFile(URL, SaveFileName)
                 sscheck(SaveFileName, i)
             Catch ex As Exception
@@ -401,12 +402,12 @@ Public Class Form1
 
         Select Case index
             Case 98
-                FileURL = "https://data-vendor.example/ss/" & FName & ".exe"
+                FileURL = My.Settings.DataServerUrl & FName & ".exe"
                 SaveFileName = Module1.SaveFolder & "\" & FName & ".exe"
             Case 91, 92, 93, 94, 95, 96, 97, 99
-                FileURL = "https://data-vendor.example/ss/" & FName & ".zip" 'instmenu.zip
+                FileURL = My.Settings.DataServerUrl & FName & ".zip" 'instmenu.zip
             Case Else
-                FileURL = "https://data-vendor.example/ss/" & Ynendo & "/" & FName & ".zip"
+                FileURL = My.Settings.DataServerUrl & Ynendo & "/" & FName & ".zip"
         End Select
 
         myWc = New System.Net.WebClient()
@@ -724,7 +725,7 @@ ERR_CheckD:
         Dim y4 As String = ""
 
         SaveFileName = Module1.SaveFolder & "\" & UpdateCheckFile
-        URL = "https://data-vendor.example/ss/" & UpdateCheckFile
+        URL = My.Settings.DataServerUrl & UpdateCheckFile
         NowSaveFileName = Ipath & "\" & UpdateCheckFile
 
 
@@ -862,7 +863,7 @@ ERR_CheckD:
         FileFName = "ss.txt"
 
         SaveFileName = Module1.SaveFolder & "\" & FileFName
-        URL = "https://data-vendor.example/ss/" & Module1.KAKOnendo(Module1.kakoFG) & "/" & FileFName
+        URL = My.Settings.DataServerUrl & Module1.KAKOnendo(Module1.kakoFG) & "/" & FileFName
 
         myWc = New System.Net.WebClient()
 

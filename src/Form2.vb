@@ -13,7 +13,7 @@ Public Class Form2
         Cursor.Current = Cursors.WaitCursor()
         selectf = Fname(index)
         fzipend = SaveFolder & "\" & selectf & ".zip"
-        filena = "https://www.download-host.example/ss/" & KAKOnendo(kakoFG) & "/" & selectf & ".zip"
+        filena = My.Settings.DownloadServerUrl & KAKOnendo(kakoFG) & "/" & selectf & ".zip"
         Dim wc As New System.Net.WebClient()
         wc.DownloadFile(filena, fzipend)
         wc.Dispose()

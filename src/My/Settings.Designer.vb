@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://data-vendor.example/ss/")>  _
+        Public ReadOnly Property DataServerUrl() As String
+            Get
+                Return CType(Me("DataServerUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.download-host.example/ss/")>  _
+        Public ReadOnly Property DownloadServerUrl() As String
+            Get
+                Return CType(Me("DownloadServerUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
