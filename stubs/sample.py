@@ -3,10 +3,12 @@
 
 Writes under ROOT the tree that sszip reads from <server>/ss/: the latest period's ss.txt and
 version files, each product's zip, the three past periods that the combo box lists, the tools
-and the updater's stamp. Every installer inside a zip is a stand-in script.
+and the updater's stamp. Every installer inside a zip is a stand-in script; unzip32.exe is built
+from unzip32exe.cs.
 Usage: sample.py ROOT
 """
 import os
+import subprocess
 import sys
 import zipfile
 
@@ -65,7 +67,8 @@ def main(root):
               program_install("adata", "TeamViewerQS_ja.exe"))
     installer(f"{ss}/zpinst.zip", "zpinst", "writes the new stamp to <drive>sszip/szdate.txt",
               f'[ -d "${{D}}sszip" ] && printf \'{STAMP}\\r\\n\' > "${{D}}sszip/szdate.txt"\n')
-    write(f"{ss}/unzip32.exe", HEAD.format(what="stands in for the unzip32.dll installer"), 0o755)
+    subprocess.run(["mcs", "-nologo", f"-out:{ss}/unzip32.exe", os.path.join(os.path.dirname(__file__), "unzip32exe.cs")],
+                   check=True)
 
 
 if __name__ == "__main__":

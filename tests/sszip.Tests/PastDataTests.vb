@@ -4,32 +4,26 @@ Public Class PastDataTests
     <Fact>
     Public Sub ChosenPeriodShowsItsDateAndCloseReturns()
         Using server As New Server()
-            server.Period("2026b3", "2026年12月 1日更新")
             server.Write("2026b1/ss.txt", "2026b1" & vbCrLf & "2026年10月 1日更新" & vbCrLf)
-            Ui.Run(Sub()
-                       Dim form = MyProject.Forms.Form1
-                       form.Show()
-                       form.ComboBoxKAI.SelectedIndex = 1
-                       Assert.False(form.Visible)
-                       Assert.True(MyProject.Forms.Form2.Visible)
-                       Assert.Equal("2026年10月 1日更新", MyProject.Forms.Form2.LabelSS.Text)
-                       MyProject.Forms.Form2.終了ToolStripMenuItem.PerformClick()
-                       Assert.True(form.Visible)
-                       Assert.False(MyProject.Forms.Form2.Visible)
-                   End Sub)
+            Ui.Start(Sub(form)
+                         form.ComboBoxKAI.SelectedIndex = 1
+                         Assert.False(form.Visible)
+                         Assert.True(MyProject.Forms.Form2.Visible)
+                         Assert.Equal("2026年10月 1日更新", MyProject.Forms.Form2.LabelSS.Text)
+                         MyProject.Forms.Form2.終了ToolStripMenuItem.PerformClick()
+                         Assert.True(form.Visible)
+                         Assert.False(MyProject.Forms.Form2.Visible)
+                     End Sub)
         End Using
     End Sub
 
     <Fact>
     Public Sub UnreachablePeriodGoesBackToForm1()
         Using server As New Server()
-            server.Period("2026b3", "2026年12月 1日更新")
-            Ui.Run(Sub()
-                       Dim form = MyProject.Forms.Form1
-                       form.Show()
-                       form.ComboBoxKAI.SelectedIndex = 0
-                       Assert.True(form.Visible)
-                   End Sub)
+            Ui.Start(Sub(form)
+                         form.ComboBoxKAI.SelectedIndex = 0
+                         Assert.True(form.Visible)
+                     End Sub)
             Assert.Contains(Ui.Messages, Function(m) m.Contains("サーバーにアクセスできない"))
         End Using
     End Sub

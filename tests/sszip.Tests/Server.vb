@@ -11,7 +11,7 @@ Friend Class Server
     Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/ss/"
     Private ReadOnly python As Process
 
-    Public Sub New()
+    Public Sub New(Optional period As String = "2026b3", Optional updated As String = "2026年12月 1日更新")
         Directory.CreateDirectory(Root)
         Dim probe As New TcpListener(Net.IPAddress.Loopback, 0)
         probe.Start()
@@ -31,6 +31,7 @@ Friend Class Server
         Next
         MySettings.Default("DataServerUrl") = $"http://127.0.0.1:{port}/ss/"
         MySettings.Default("DownloadServerUrl") = $"http://127.0.0.1:{port}/ss/"
+        Me.Period(period, updated)
     End Sub
 
     ' One file under ss/ on the server.

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Threading
+Imports sszip.My
 
 ' Test helper: runs the program's forms on a thread of their own, as the program does,
 ' and answers every modal message box that they raise, keeping its text.
@@ -30,6 +31,18 @@ Friend Module Ui
         Answers.Clear()
         If failure IsNot Nothing Then Throw failure
     End Sub
+
+    ' Starts Form1 as the program does, then runs the action on it; True when Form1 has closed.
+    Public Function Start(Optional action As Action(Of sszip.Form1) = Nothing) As Boolean
+        Dim closed As Boolean
+        Run(Sub()
+                Dim form = MyProject.Forms.Form1
+                form.Show()
+                If action IsNot Nothing Then action(form)
+                closed = form.IsDisposed
+            End Sub)
+        Return closed
+    End Function
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
