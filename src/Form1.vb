@@ -56,6 +56,7 @@ Public Class Form1
 
         'zipインストールの確認
         zipCHECK()
+        If Me.IsDisposed Then Exit Sub
 
         UpdateCheck()
     End Sub
@@ -411,8 +412,16 @@ Public Class Form1
         End Select
 
         myWc = New System.Net.WebClient()
-        myWc.DownloadFile(FileURL, SaveFileName)
-        myWc.Dispose()
+        Try
+            myWc.DownloadFile(FileURL, SaveFileName)
+        Catch ex As Exception
+            MsgBox("インターネットに接続されていません。または、サーバーにアクセスできない状態です。")
+            Cursor.Current = Cursors.Default
+            Labelshori.Visible = False
+            Exit Sub
+        Finally
+            myWc.Dispose()
+        End Try
 
         Dim rCode As Long
         Dim EXEFileName As String
@@ -423,7 +432,7 @@ Public Class Form1
 
             'ファイル解凍処理_全部
             outputff = 0
-            Dim strSourceZipFile As String = "-o " & SaveFileName & " " & Module1.SaveFolder & "\"
+            Dim strSourceZipFile As String = "-o """ & SaveFileName & """ """ & Module1.SaveFolder & "\"""
             Dim strTargeUnzipDirectory As String = ""
 
             rCode = zip.UnZip(outputff, strSourceZipFile, strTargeUnzipDirectory, 0)
@@ -432,7 +441,8 @@ Public Class Form1
                 MsgBox("エラーが発生しました。")
             Else
                 Try
-                    Dim p As Process = System.Diagnostics.Process.Start(EXEFileName)
+                    Using p As Process = System.Diagnostics.Process.Start(EXEFileName)
+                    End Using
                     If index >= 98 Then
                         Me.Close()
                     Else
@@ -450,7 +460,8 @@ Public Class Form1
         Else
             Try
                 EXEFileName = SaveFileName
-                Dim p As Process = System.Diagnostics.Process.Start(EXEFileName)
+                Using p As Process = System.Diagnostics.Process.Start(EXEFileName)
+                End Using
                 'form1を終了
                 Me.Close()
             Catch ex As Exception
@@ -483,7 +494,8 @@ Public Class Form1
         End Select
 
         Try
-            Dim p As Process = System.Diagnostics.Process.Start(filee)
+            Using p As Process = System.Diagnostics.Process.Start(filee)
+            End Using
             If index = 1 Then
                 'form1を終了
                 Me.Close()

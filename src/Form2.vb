@@ -15,11 +15,17 @@ Public Class Form2
         fzipend = SaveFolder & "\" & selectf & ".zip"
         filena = My.Settings.DownloadServerUrl & KAKOnendo(kakoFG) & "/" & selectf & ".zip"
         Dim wc As New System.Net.WebClient()
-        wc.DownloadFile(filena, fzipend)
-        wc.Dispose()
+        Try
+            wc.DownloadFile(filena, fzipend)
+        Catch ex As Exception
+            MsgBox("インターネットに接続されていません。または、サーバーにアクセスできない状態です。")
+            GoTo ibusygoto
+        Finally
+            wc.Dispose()
+        End Try
         LocalFolderexe = SaveFolder & "\" & selectf & ".exe"
 
-        flag = zip.UnZip(0, "-o " & fzipend & " " & SaveFolder & "\", "", 0)
+        flag = zip.UnZip(0, "-o """ & fzipend & """ """ & SaveFolder & "\""", "", 0)
         If flag <> 0 Then
             MsgBox("エラーが発生しました。")
             GoTo ibusygoto
@@ -27,7 +33,8 @@ Public Class Form2
 
 
         Try
-            Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start(LocalFolderexe)
+            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(LocalFolderexe)
+            End Using
         Catch ex As Exception
             If Err.Number = 5 Then
             Else
@@ -47,6 +54,10 @@ ibusygoto:
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Labelshori.Visible = False
+    End Sub
+
+    Private Sub Form2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Form1.Show()
     End Sub
 
 

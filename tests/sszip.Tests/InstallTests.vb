@@ -21,6 +21,35 @@ Public Class InstallTests
     End Sub
 
     <Fact>
+    Public Sub MissingZipGivesMessageAndClearsBusyLabelOnBothForms()
+        Using server As New Server()
+            server.Write("2026a6/ss.txt", "2026a6" & vbCrLf & "2026年 9月 1日更新" & vbCrLf)
+            Ui.Start(Sub(form)
+                         form.Button7.PerformClick()
+                         Assert.False(form.Labelshori.Visible)
+                         form.ComboBoxKAI.SelectedIndex = 2
+                         MyProject.Forms.Form2.Button3.PerformClick()
+                         Assert.False(MyProject.Forms.Form2.Labelshori.Visible)
+                     End Sub)
+            Assert.Equal(2, Ui.Messages.Where(Function(m) m.Contains("サーバーにアクセスできない")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveFolderWithASpaceStillUnpacks()
+        Using server As New Server()
+            server.Installer("2026b3/all.zip", "all.exe")
+            Dim folder = Server.Drive & "adata/work space"
+            Directory.CreateDirectory(folder)
+            Ui.Start(Sub(form)
+                         Module1.SaveFolder = folder
+                         form.Button7.PerformClick()
+                     End Sub)
+            Assert.True(Server.Ran(folder & "/all.exe"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ProductWithoutRegistrationDownloadsNothing()
         Using server As New Server()
             server.Installer("2026b3/ss32.zip", "ss32.exe")

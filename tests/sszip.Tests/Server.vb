@@ -62,6 +62,12 @@ Friend Class Server
         Process.Start(New ProcessStartInfo("python3", $"-c ""{make}"" {Root}{zip} {exe}") With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
+    ' The unzip32.exe stand-in of stubs/, built with mcs as stubs/sample.py builds it.
+    Public Sub Unzip32Setup()
+        Dim source = MyProject.Application.Info.DirectoryPath & "/../../../../../stubs/unzip32exe.cs"
+        Process.Start(New ProcessStartInfo("mcs", $"-nologo -out:{Root}unzip32.exe {source}") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
     Public Shared Function Ran(exe As String) As Boolean
         For i = 1 To 100
             If File.Exists(exe & ".ran") Then Return True

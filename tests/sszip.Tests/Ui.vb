@@ -15,11 +15,15 @@ Friend Module Ui
                                 Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
                                 AddHandler timer.Tick, AddressOf AnswerBoxes
                                 timer.Start()
+                                ' an exception that the forms' message loop catches fails the test too
+                                Dim caught As ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
+                                AddHandler System.Windows.Forms.Application.ThreadException, caught
                                 Try
                                     action()
                                 Catch ex As Exception
                                     failure = ex
                                 End Try
+                                RemoveHandler System.Windows.Forms.Application.ThreadException, caught
                                 timer.Dispose()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                     f.Dispose()
