@@ -397,7 +397,7 @@ Public Class Form1
         Dim FName As String
         Dim myWc As WebClient
         Dim SaveFileName As String
-        FName = Module1.fname(index)
+        FName = Module1.Fname(index)
 
         SaveFileName = Module1.SaveFolder & "\" & FName & ".zip"
 
@@ -707,9 +707,9 @@ ERR_CheckD:
     End Sub
 
     Private Sub アップデータ最新版ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles アップデータ最新版ToolStripMenuItem.Click
-        uodateGO()
+        updateGO()
     End Sub
-    Private Sub uodateGO()
+    Private Sub updateGO()
         Try
             jikouEXE(99)
         Catch ex As Exception
@@ -769,7 +769,7 @@ ERR_CheckD:
                 Exit Sub
             End If
 
-            uodateGO()
+            updateGO()
 
         End If
 
@@ -840,7 +840,7 @@ ERR_CheckD:
 
     End Sub
 
-    Private Sub Label4_Click(sender As Object, e As EventArgs) Handles LabelNew3.Click
+    Private Sub LabelNew3_Click(sender As Object, e As EventArgs) Handles LabelNew3.Click
 
     End Sub
 
