@@ -188,52 +188,52 @@ Public Class Form1
         If ky1 = "a" Or ky1 = "A" Then
             Select Case y3
                 Case 6
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 8月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a5"
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 7月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a4"
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 6月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a3"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 8月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a5"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 7月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a4"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 6月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a3"
                 Case 5
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 7月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a4"
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 6月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a3"
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 5月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a2"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 7月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a4"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 6月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a3"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 5月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a2"
                 Case 4
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 6月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a3"
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 5月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a2"
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 4月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a1"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 6月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a3"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 5月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a2"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 4月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a1"
                 Case 3
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 5月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a2"
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 4月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a1"
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 3月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)).ToString & "b6"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 5月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a2"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 4月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a1"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 3月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)) & "b6"
 
                 Case 2
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 4月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a1"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 4月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a1"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 3月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2 - 1)).ToString & "b6"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 3月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2 - 1)) & "b6"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 2月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)).ToString & "b5"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 2月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)) & "b5"
                 Case 1
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 3月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2 - 1)).ToString & "b6"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 3月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2 - 1)) & "b6"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 2月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2 - 1)).ToString & "b5"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 2月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2 - 1)) & "b5"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 1月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)).ToString & "b4"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 1月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2 - 1)) & "b4"
             End Select
 
         End If
@@ -241,64 +241,64 @@ Public Class Form1
         If ky1 = "b" Or ky1 = "B" Then
             Select Case y3
                 Case 6
-                    Module1.KAKOhizuke(0) = Trim(Str(y2 + 1)).ToString & "年  2月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "b5"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2 + 1)) & "年  2月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "b5"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2 + 1)).ToString & "年  1月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "b4"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2 + 1)) & "年  1月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "b4"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 12月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "b3"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 12月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "b3"
 
                 Case 5
-                    Module1.KAKOhizuke(0) = Trim(Str(y2 + 1)).ToString & "年  1月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "b4"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2 + 1)) & "年  1月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "b4"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 12月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "b3"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 12月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "b3"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 11月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "b2"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 11月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "b2"
 
                 Case 4
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 12月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "b3"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 12月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "b3"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 11月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "b2"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 11月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "b2"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年 10月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "b1"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年 10月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "b1"
 
                 Case 3
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 11月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "b2"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 11月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "b2"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年 10月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "b1"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年 10月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "b1"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年  9月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a6"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年  9月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a6"
 
                 Case 2
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年 10月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "b1"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年 10月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "b1"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年  9月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a6"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年  9月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a6"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年  8月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a5"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年  8月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a5"
 
                 Case 1
-                    Module1.KAKOhizuke(0) = Trim(Str(y2)).ToString & "年  9月"
-                    Module1.KAKOnendo(0) = Trim(Str(y2)).ToString & "a6"
+                    Module1.KAKOhizuke(0) = Trim(Str(y2)) & "年  9月"
+                    Module1.KAKOnendo(0) = Trim(Str(y2)) & "a6"
 
-                    Module1.KAKOhizuke(1) = Trim(Str(y2)).ToString & "年  8月"
-                    Module1.KAKOnendo(1) = Trim(Str(y2)).ToString & "a5"
+                    Module1.KAKOhizuke(1) = Trim(Str(y2)) & "年  8月"
+                    Module1.KAKOnendo(1) = Trim(Str(y2)) & "a5"
 
-                    Module1.KAKOhizuke(2) = Trim(Str(y2)).ToString & "年  7月"
-                    Module1.KAKOnendo(2) = Trim(Str(y2)).ToString & "a4"
+                    Module1.KAKOhizuke(2) = Trim(Str(y2)) & "年  7月"
+                    Module1.KAKOnendo(2) = Trim(Str(y2)) & "a4"
             End Select
 
         End If

@@ -38,7 +38,7 @@ Public Class Form2
         Catch ex As Exception
             If Err.Number = 5 Then
             Else
-                MsgBox(CStr(Err.Number) & ":" & ErrorToString(Err.Number), , "エラーが発生しました。")
+                MsgBox(Err.Number & ":" & ErrorToString(Err.Number), , "エラーが発生しました。")
             End If
         End Try
 
