@@ -390,7 +390,6 @@ Public Class Form1
     Private Sub jikouEXE(ByVal index As Integer)
 
         Labelshori.Visible = True
-        Dim outputff As Integer = 0
         Dim FileURL As String
         Cursor.Current = Cursors.WaitCursor
 
@@ -431,11 +430,7 @@ Public Class Form1
             EXEFileName = Module1.SaveFolder & "\" & FName & ".exe"
 
             'ファイル解凍処理_全部
-            outputff = 0
-            Dim strSourceZipFile As String = "-o """ & SaveFileName & """ """ & Module1.SaveFolder & "\"""
-            Dim strTargeUnzipDirectory As String = ""
-
-            rCode = zip.UnZip(outputff, strSourceZipFile, strTargeUnzipDirectory, 0)
+            rCode = zip.UnZip(0, "-o """ & SaveFileName & """ """ & Module1.SaveFolder & "\""", "", 0)
 
             If rCode <> 0 Then
                 MsgBox("エラーが発生しました。")
@@ -723,18 +718,15 @@ ERR_CheckD:
 
     Private Sub UpdateCheck()
         On Error GoTo ERR_CheckD
-        Dim y1 As String
-        Dim y2 As String
+        Dim y1 As String = ""
+        Dim y2 As String = ""
 
         Dim s As Int16 '手続きで使用
-        Dim ww1 As String = ""
 
         Dim SaveFileName As String
         Dim URL As String
         Dim NowSaveFileName As String
         Dim myWc As System.Net.WebClient
-
-        Dim y4 As String = ""
 
         SaveFileName = Module1.SaveFolder & "\" & UpdateCheckFile
         URL = My.Settings.DataServerUrl & UpdateCheckFile
@@ -747,15 +739,13 @@ ERR_CheckD:
 
         s = FreeFile()
         FileOpen(s, SaveFileName, OpenMode.Input)
-        Input(s, ww1)
+        Input(s, y1)
         FileClose(s) : s = 0
-        y1 = ww1
 
         s = FreeFile()
         FileOpen(s, NowSaveFileName, OpenMode.Input)
-        Input(s, y4)
+        Input(s, y2)
         FileClose(s) : s = 0
-        y2 = y4
 
         If y1 <> y2 Then
             Dim res As DialogResult
